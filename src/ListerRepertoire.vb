@@ -1,0 +1,86 @@
+Imports System.IO
+
+Public Class ListerRepertoire
+    Dim TheTreeview As Windows.Forms.TreeView
+    Private Delegate Function TN_Delegate(ByVal a As TreeNode) As Integer
+    Public Sub New(ByVal TV As TreeView)
+        TheTreeview = TV
+    End Sub
+    Public Sub Clear()
+        ''On efface la treeview
+        TheTreeview.Nodes.Clear()
+    End Sub
+    Public Sub Expand()
+        TheTreeview.ExpandAll()
+    End Sub
+    Public Sub ListerMesRepertoire(ByVal Rep As String, ByVal Parent As TreeNode, ByVal ProgOnly As Boolean)
+        ''On liste le contenu du repertoire REP (en FICHIERS et SOUS-REPERTOIRES)
+        Try
+            For Each z As String In Directory.GetFileSystemEntries(Rep)
+                ''Le fichier est juste dans le répertoire, on la retire
+                Dim es As String = Mid(z, Len(Rep) + 1)
+                es = Replace(es, "\", "")
+                If File.Exists(z) And ProgOnly = False Then
+                    Dim tt As String = ""
+                    ' The last three characters are compared case-insensitively, and a text file's
+                    ' whole content becomes its tooltip.
+                    If UCase(Right(z, 3)) = "TXT" Then tt = My.Computer.FileSystem.ReadAllText(z)
+                    If UCase(Right(z, 3)) = "WAV" Then tt = "Double-cliquer pour jouer le son"
+                    AddNode(es, True, Parent, tt, z)
+                Else
+                    Dim Ok As Boolean = (ProgOnly = False)
+                    If Left(es, 1) = "#" Then Ok = True
+                    If es = "PGM" Then Ok = True
+                    ' Below a node whose text starts with "PGM", every entry is listed, even in
+                    ' ProgOnly mode.
+                    If Not IsNothing(Parent) Then If Left(Parent.Text, 3) = "PGM" Then Ok = True
+                    If Ok Then
+                        Dim n As TreeNode = AddNode(es, False, Parent, "", "")
+                        ListerMesRepertoire(z, n, ProgOnly)
+                    End If
+                End If
+            Next
+        Catch ex3 As DirectoryNotFoundException
+        Catch ex2 As UnauthorizedAccessException
+        Catch ex As Exception
+            ' Missing or forbidden folders are skipped silently; only other errors are shown.
+            MsgBox("Erreur : " & ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+    Private Function AddNode(ByVal StrNom As String, ByVal BlFile As Boolean, ByVal Parent As TreeNode, ByVal tT As String, ByVal monTag As String) As TreeNode
+        Try
+            Dim Result As TreeNode
+            If (Parent IsNot Nothing) Then
+                Dim NewItem As New TreeNode
+                NewItem.Text = StrNom
+                NewItem.ToolTipText = tT
+                NewItem.Tag = monTag
+
+                With TheTreeview
+                    ' Invoke runs Nodes.Add on the thread that owns the tree view, so listing can
+                    ' run from a worker thread. Add returns the new index, which matches
+                    ' TN_Delegate.
+                    .Invoke(New TN_Delegate(AddressOf Parent.Nodes.Add), New Object() {NewItem})
+                End With
+
+                Result = NewItem
+            Else
+                Dim NewItem As New TreeNode
+                NewItem.Text = StrNom
+                NewItem.ToolTipText = tT
+                NewItem.Tag = monTag
+
+                With TheTreeview
+                    .Invoke(New TN_Delegate(AddressOf TheTreeview.Nodes.Add), New Object() {NewItem})
+                End With
+
+                Result = NewItem
+            End If
+            ' Lets the form repaint while the tree fills.
+            Application.DoEvents()
+            Return Result
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
+End Class
