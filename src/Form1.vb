@@ -51,8 +51,8 @@ Public Class Form1
                 ' the value at 0-based index p+4.
                 Dim s As String = line.Substring(InStr(line, "SSID=") + 4)
                 ' InStr returns the 1-based position of the CR, so subtracting one gives the value
-                ' length: "ABC" & vbCrLf gives 4-1=3. Each value must end with CRLF, which
-                ' WriteLine writes on Windows.
+                ' length: "ABC" & vbCrLf gives 4-1=3. Each value must end with CRLF, which the
+                ' writer in Btn_Generer_Click uses on every platform.
                 TB_SSID.Text = s.Substring(0, InStr(s, vbCrLf) - 1)
                 s = line.Substring(InStr(line, "PW=") + 2)
                 TB_PW.Text = s.Substring(0, InStr(s, vbCrLf) - 1)
@@ -135,6 +135,7 @@ Public Class Form1
         ' PARAM.TXT is written into the source folder first so the copy loop below puts the new
         ' settings on the card. Windows paths ignore case, so this is the Param.txt read at load.
         Using wParals As StreamWriter = New StreamWriter(TB_Src.Text & "\PARAM.TXT")
+            wParals.NewLine = vbCrLf
             wParals.WriteLine("LANGUE=1")
             wParals.WriteLine("PROGRAMME=1")
             wParals.WriteLine("JUGE=1")
@@ -149,11 +150,11 @@ Public Class Form1
             wParals.WriteLine("NRT=" & IIf(CB_NRT.Checked, 1, 0))
         End Using
 
-        ' The drive letter is the first character of the destination path, so TB_Dest must start
-        ' with a letter such as "G:\".
+        ' The drive letter is the first character of the destination path, such as "G:\". A
+        ' destination without a drive letter passes when its folder exists.
         wLettreLecteurDest = Strings.Left(TB_Dest.Text, 1)
 
-        If Not Directory.Exists(wLettreLecteurDest & ":\") Then
+        If Not Directory.Exists(wLettreLecteurDest & ":\") And Not Directory.Exists(TB_Dest.Text) Then
             MessageBox.Show("Device """ & UCase(wLettreLecteurDest) & """ do not exists", "Notaumatic", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Exit Sub
         End If
@@ -311,10 +312,10 @@ Public Class Form1
 
         Try
             For Each wFichier In Directory.GetFileSystemEntries(TB_Src.Text)
-                ' Removing the source path and the backslashes leaves the bare folder name, e.g.
+                ' Removing the source path and the separators leaves the bare folder name, e.g.
                 ' "#ENG".
                 Dim wReduitTexte As String = Mid(wFichier, Len(TB_Src.Text) + 1)
-                wReduitTexte = Replace(wReduitTexte, "\", "")
+                wReduitTexte = Replace(wReduitTexte, Path.DirectorySeparatorChar, "")
 
                 If Not File.Exists(wFichier) Then
                     ' A language folder is "#" plus three characters and only counts when it holds
@@ -389,7 +390,7 @@ Public Class Form1
                 ' The +10 skips the source path plus the nine characters of "\#" + three letters +
                 ' "\PGM". For source "C:\S", "C:\S\#ENG\PGM\P1" yields "\P1", then "P1".
                 Dim wReduitTexte As String = Mid(wPgm, Len(TB_Src.Text) + 10)
-                wReduitTexte = Replace(wReduitTexte, "\", "")
+                wReduitTexte = Replace(wReduitTexte, Path.DirectorySeparatorChar, "")
                 If Not File.Exists(wPgm) Then
                     wNbrProgs += 1
                     ReDim Preserve wProgs(wNbrProgs)
@@ -422,9 +423,11 @@ Public Class Form1
 
     End Sub
 
-    Private Sub TB_PGM_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles TB_PGM.CellClick
+    Private Sub TB_PGM_CellClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles TB_PGM.CellMouseUp
         If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex < 0 Then Exit Sub
+        ' The marks follow the mouse up, which comes after the click's selection on every
+        ' platform. Mono raises CellClick on mouse down, before the selection.
         ' Empty cells cannot stay selected. Cells never filled hold Nothing, which VB compares
         ' equal to "".
         If TB_PGM.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "" Then

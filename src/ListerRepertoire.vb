@@ -19,7 +19,7 @@ Public Class ListerRepertoire
             For Each z As String In Directory.GetFileSystemEntries(Rep)
                 ''Le fichier est juste dans le répertoire, on la retire
                 Dim es As String = Mid(z, Len(Rep) + 1)
-                es = Replace(es, "\", "")
+                es = Replace(es, Path.DirectorySeparatorChar, "")
                 If File.Exists(z) And ProgOnly = False Then
                     Dim tt As String = ""
                     ' The last three characters are compared case-insensitively, and a text file's
