@@ -61,13 +61,15 @@ Public Class Form1
                 s = line.Substring(InStr(line, "URLSERVER=") + 9)
                 TB_URL.Text = s.Substring(0, InStr(s, vbCrLf) - 1)
 
-                If line.ElementAt(InStr(line, "WIFI") + 4) = "1" Then
+                ' WIFI and NRT are searched at a line start, so a value holding their text, such
+                ' as SSID "MYWIFI", is skipped. The line feed adds one to the offset.
+                If line.ElementAt(InStr(line, vbLf & "WIFI=") + 5) = "1" Then
                     CB_WIFI.Checked = True
                 Else
                     CB_WIFI.Checked = False
                 End If
 
-                If line.ElementAt(InStr(line, "NRT") + 3) = "1" Then
+                If line.ElementAt(InStr(line, vbLf & "NRT=") + 4) = "1" Then
                     CB_NRT.Checked = True
                 Else
                     CB_NRT.Checked = False
@@ -181,6 +183,8 @@ Public Class Form1
                 ' is over.
                 wFormatProcessInput.Write(vbCrLf)
                 wFormatProcess.WaitForExit()
+                wFormatProcessInput.Close()
+                wFormatProcess.Dispose()
                 ' The old listing no longer matches the formatted card.
                 c_Dest.Clear()
                 Btn_Generer.Text = "Formatting done"
@@ -339,7 +343,12 @@ Public Class Form1
             MsgBox("Error : " & ex.Message, 16)
         End Try
 
-        If wNbLangues = 0 Then Exit Sub
+        ' Without a language the grid of the previous source is emptied, so nothing of it is
+        ' copied.
+        If wNbLangues = 0 Then
+            TB_PGM.ColumnCount = 0
+            Exit Sub
+        End If
 
         TB_PGM.Rows.Clear()
         TB_PGM.ColumnCount = wNbLangues
@@ -399,6 +408,8 @@ Public Class Form1
                 End If
             Next
         Next
+        ' Without a program the columns stay empty; wProgs only holds its empty first slot.
+        If wNbrProgs < 0 Then Exit Sub
         Array.Sort(wProgs)
 
         Dim wPosLanguePrec As Integer = 999
@@ -428,21 +439,26 @@ Public Class Form1
         If e.ColumnIndex < 0 Then Exit Sub
         ' The marks follow the mouse up, which comes after the click's selection on every
         ' platform. Mono raises CellClick on mouse down, before the selection.
+        ' Police barrée ou grasse
+        ' A click without CTRL deselects the other cells, so every cell's mark is set again.
+        For Each wLigne As DataGridViewRow In TB_PGM.Rows
+            For Each wCase As DataGridViewCell In wLigne.Cells
+                With wCase
+                    ' Bold marks a selected program, strikeout an unselected one.
+                    If .Selected = False Then
+                        .Style.Font = New Font(TB_PGM.DefaultCellStyle.Font, FontStyle.Strikeout)
+                    Else
+                        .Style.Font = New Font(TB_PGM.DefaultCellStyle.Font, FontStyle.Bold)
+                    End If
+                End With
+            Next
+        Next
         ' Empty cells cannot stay selected. Cells never filled hold Nothing, which VB compares
         ' equal to "".
         If TB_PGM.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "" Then
             TB_PGM.Rows(e.RowIndex).Cells(e.ColumnIndex).Selected = False
             Exit Sub
         End If
-        ' Police barrée ou grasse
-        With TB_PGM.Rows(e.RowIndex).Cells(e.ColumnIndex)
-            ' Bold marks a selected program, strikeout an unselected one.
-            If .Selected = False Then
-                .Style.Font = New Font(TB_PGM.DefaultCellStyle.Font, FontStyle.Strikeout)
-            Else
-                .Style.Font = New Font(TB_PGM.DefaultCellStyle.Font, FontStyle.Bold)
-            End If
-        End With
     End Sub
 #End Region
 

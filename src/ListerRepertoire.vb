@@ -27,11 +27,11 @@ Public Class ListerRepertoire
                     If UCase(Right(z, 3)) = "TXT" Then tt = My.Computer.FileSystem.ReadAllText(z)
                     If UCase(Right(z, 3)) = "WAV" Then tt = "Double-cliquer pour jouer le son"
                     AddNode(es, True, Parent, tt, z)
-                Else
+                ElseIf Not File.Exists(z) Then
                     Dim Ok As Boolean = (ProgOnly = False)
                     If Left(es, 1) = "#" Then Ok = True
                     If es = "PGM" Then Ok = True
-                    ' Below a node whose text starts with "PGM", every entry is listed, even in
+                    ' Below a node whose text starts with "PGM", every folder is listed, even in
                     ' ProgOnly mode.
                     If Not IsNothing(Parent) Then If Left(Parent.Text, 3) = "PGM" Then Ok = True
                     If Ok Then

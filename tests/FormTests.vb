@@ -42,6 +42,22 @@ Public Class FormTests
         wControle.GetType().GetMethod(wMethode, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(wControle, {wArgs})
     End Sub
 
+    ' Runs the action and closes each dialog it opens, as a user's Cancel does; returns their titles.
+    Private Shared Function Fermer(wAction As Action) As List(Of String)
+        Dim wTitres As New List(Of String)
+        Using wMinuterie As New Timer With {.Interval = 300}
+            AddHandler wMinuterie.Tick, Sub()
+                                            For Each wDialogue In Application.OpenForms.Cast(Of Form).Where(Function(f) Not TypeOf f Is Form1).ToList()
+                                                wTitres.Add(wDialogue.Text)
+                                                wDialogue.Close()
+                                            Next
+                                        End Sub
+            wMinuterie.Start()
+            wAction()
+        End Using
+        Return wTitres
+    End Function
+
     Private Shared Function Noeuds(wNoeuds As TreeNodeCollection) As List(Of TreeNode)
         Dim wListe As New List(Of TreeNode)
         For Each wNoeud As TreeNode In wNoeuds
@@ -99,6 +115,17 @@ Public Class FormTests
         Assert.Equal({"P1", "P1"}, {wGrille.Rows(1).Cells(0).Value, wGrille.Rows(1).Cells(1).Value})
         Assert.Equal({"P2", Nothing}, {wGrille.Rows(2).Cells(0).Value, wGrille.Rows(2).Cells(1).Value})
         Assert.True(wGrille.Rows(0).Cells(0).Style.Font.Bold)
+
+        ' Browse, then Cancel: a source without language empties the grid, one whose PGM is empty keeps its column.
+        Dim wAutre = Path.Combine(wRacine, "other")
+        Directory.CreateDirectory(wAutre)
+        wForm.TB_Src.Text = wAutre
+        Fermer(Sub() wForm.Bt_Src.PerformClick())
+        Assert.Equal(0, wGrille.ColumnCount)
+        Directory.CreateDirectory(Path.Combine(wAutre, "#ENG/PGM"))
+        Fermer(Sub() wForm.Bt_Src.PerformClick())
+        Assert.Equal("ENG", wGrille.Columns.Cast(Of DataGridViewColumn).Single().HeaderText)
+        Assert.Equal(0, wGrille.RowCount)
     End Sub
 
     <Fact>
@@ -116,10 +143,14 @@ Public Class FormTests
         wCliquer(1, 1)
         Assert.True(wGrille.Rows(1).Cells(1).Selected)
         Assert.True(wGrille.Rows(1).Cells(1).Style.Font.Bold)
-        ' A CTRL+Click on a chosen cell leaves it unselected.
-        wGrille.Rows(1).Cells(1).Selected = False
-        Declencher(wGrille, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(1, 1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+        ' A click without CTRL deselects the cell chosen before.
+        wCliquer(2, 0)
+        Assert.False(wGrille.Rows(1).Cells(1).Selected)
         Assert.True(wGrille.Rows(1).Cells(1).Style.Font.Strikeout)
+        ' A CTRL+Click on a chosen cell leaves it unselected.
+        wGrille.Rows(2).Cells(0).Selected = False
+        Declencher(wGrille, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, 2, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+        Assert.True(wGrille.Rows(2).Cells(0).Style.Font.Strikeout)
     End Sub
 
     <Fact>
@@ -128,14 +159,17 @@ Public Class FormTests
         Directory.CreateDirectory(Path.Combine(wDest, "#ENG/SOUNDS"))
         Directory.CreateDirectory(Path.Combine(wDest, "OTHER"))
         File.WriteAllText(Path.Combine(wDest, "readme.txt"), "hello")
-        Dim wForm = Ouvrir()
+        File.WriteAllText(Path.Combine(wDest, "#notes.txt"), "")
+        File.WriteAllText(Path.Combine(wDest, "#ENG/PGM/notes.txt"), "")
+        Dim wForm As Form1 = Nothing
+        Assert.Empty(Fermer(Sub() wForm = Ouvrir()))
         Dim wArbre = wForm.TV_Dest
         Assert.Equal({"#ENG", "PGM", "P1"}, Noeuds(wArbre.Nodes).Select(Function(n) n.Text).ToArray())
         Assert.True(Noeuds(wArbre.Nodes).All(Function(n) n.Nodes.Count = 0 Or n.IsExpanded))
 
         wForm.RadioButton2.PerformClick()
         Dim wTous = Noeuds(wArbre.Nodes)
-        Assert.Equal({"#ENG", "OTHER", "P1", "PGM", "SOUNDS", "readme.txt"}, wTous.Select(Function(n) n.Text).OrderBy(Function(t) t, StringComparer.Ordinal).ToArray())
+        Assert.Equal({"#ENG", "#notes.txt", "OTHER", "P1", "PGM", "SOUNDS", "notes.txt", "readme.txt"}, wTous.Select(Function(n) n.Text).OrderBy(Function(t) t, StringComparer.Ordinal).ToArray())
         Assert.Equal("hello", wTous.Single(Function(n) n.Text = "readme.txt").ToolTipText)
 
         wForm.RadioButton1.PerformClick()
