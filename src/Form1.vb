@@ -108,7 +108,7 @@ Public Class Form1
         Catch ex As DirectoryNotFoundException
             Exit Sub
         Catch ex As Exception
-            MsgBox("Error : " & ex.Message, 16)
+            MsgBox("Error : " & ex.Message, MsgBoxStyle.Critical)
         End Try
 
         ' On cancel the previous destination is kept and listed again.
@@ -204,7 +204,7 @@ Public Class Form1
                                                        TB_Dest.Text & "\" & wFichiersSysteme(J),
                                                    True)
                 Catch ex As DirectoryNotFoundException
-                    MsgBox("Error : " & ex.Message, 16)
+                    MsgBox("Error : " & ex.Message, MsgBoxStyle.Critical)
                     Exit Sub
                 End Try
                 Btn_Generer.Text = "File : " & wFichiersSysteme(J)
@@ -226,7 +226,7 @@ Public Class Form1
                 Try
                     My.Computer.FileSystem.CreateDirectory(TB_Dest.Text & "\#" & TB_PGM.Columns(K).HeaderText)
                 Catch ex As DirectoryNotFoundException
-                    MsgBox("Error : " & ex.Message, 16)
+                    MsgBox("Error : " & ex.Message, MsgBoxStyle.Critical)
                     Exit Sub
                 End Try
 
@@ -340,7 +340,7 @@ Public Class Form1
         Catch ex1 As UnauthorizedAccessException
             Exit Sub
         Catch ex As Exception
-            MsgBox("Error : " & ex.Message, 16)
+            MsgBox("Error : " & ex.Message, MsgBoxStyle.Critical)
         End Try
 
         ' Without a language the grid of the previous source is emptied, so nothing of it is
