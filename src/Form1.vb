@@ -122,7 +122,7 @@ Public Class Form1
 
     Private Sub Btn_Generer_Click(sender As Object, e As EventArgs) Handles Btn_Generer.Click
         Dim wLettreLecteurDest As String
-        Dim wDestinationExiste As DialogResult
+        Dim wReponseFormat As DialogResult
         Dim wFichiersSysteme() As String
         Dim wResultat As Boolean
         Dim J As Integer
@@ -136,20 +136,20 @@ Public Class Form1
         End If
         ' PARAM.TXT is written into the source folder first so the copy loop below puts the new
         ' settings on the card. Windows paths ignore case, so this is the Param.txt read at load.
-        Using wParals As StreamWriter = New StreamWriter(TB_Src.Text & "\PARAM.TXT")
-            wParals.NewLine = vbCrLf
-            wParals.WriteLine("LANGUE=1")
-            wParals.WriteLine("PROGRAMME=1")
-            wParals.WriteLine("JUGE=1")
-            wParals.WriteLine("VOL=1")
-            wParals.WriteLine("DOSSARD=1")
-            wParals.WriteLine("NBFEUIL=" & IIf(RadioButton1T.Checked, 1, 2))
-            wParals.WriteLine("SSID=" & TB_SSID.Text)
-            wParals.WriteLine("PW=" & TB_PW.Text)
-            wParals.WriteLine("IPSERVER=" & TB_IP.Text)
-            wParals.WriteLine("URLSERVER=" & TB_URL.Text)
-            wParals.WriteLine("WIFI=" & IIf(CB_WIFI.Checked, 1, 0))
-            wParals.WriteLine("NRT=" & IIf(CB_NRT.Checked, 1, 0))
+        Using wFichierParam As StreamWriter = New StreamWriter(TB_Src.Text & "\PARAM.TXT")
+            wFichierParam.NewLine = vbCrLf
+            wFichierParam.WriteLine("LANGUE=1")
+            wFichierParam.WriteLine("PROGRAMME=1")
+            wFichierParam.WriteLine("JUGE=1")
+            wFichierParam.WriteLine("VOL=1")
+            wFichierParam.WriteLine("DOSSARD=1")
+            wFichierParam.WriteLine("NBFEUIL=" & IIf(RadioButton1T.Checked, 1, 2))
+            wFichierParam.WriteLine("SSID=" & TB_SSID.Text)
+            wFichierParam.WriteLine("PW=" & TB_PW.Text)
+            wFichierParam.WriteLine("IPSERVER=" & TB_IP.Text)
+            wFichierParam.WriteLine("URLSERVER=" & TB_URL.Text)
+            wFichierParam.WriteLine("WIFI=" & IIf(CB_WIFI.Checked, 1, 0))
+            wFichierParam.WriteLine("NRT=" & IIf(CB_NRT.Checked, 1, 0))
         End Using
 
         ' The drive letter is the first character of the destination path, such as "G:\". A
@@ -164,8 +164,8 @@ Public Class Form1
         ' Drive letters A to D are never offered for formatting. The test compares the upper-cased
         ' letter as a string.
         If UCase(wLettreLecteurDest) >= "E" Then
-            wDestinationExiste = MessageBox.Show("Do you want to format """ & UCase(wLettreLecteurDest) & """ ?" & vbCrLf & "All datas will be lost.", "WARNING !", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            If wDestinationExiste = DialogResult.Yes Then
+            wReponseFormat = MessageBox.Show("Do you want to format """ & UCase(wLettreLecteurDest) & """ ?" & vbCrLf & "All datas will be lost.", "WARNING !", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            If wReponseFormat = DialogResult.Yes Then
                 Dim wFormatProcess As Process
                 Dim wProcessStartInfo As ProcessStartInfo = New ProcessStartInfo()
                 wProcessStartInfo.FileName = "format.com"
@@ -366,7 +366,7 @@ Public Class Form1
             .ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.Raised
             .RowHeadersBorderStyle = DataGridViewHeaderBorderStyle.Raised
             .CellBorderStyle = DataGridViewCellBorderStyle.Single
-            ' Selection colours equal the normal ones, so only the font set in TB_PGM_CellClick
+            ' Selection colours equal the normal ones, so only the font set in TB_PGM_CellMouseUp
             ' shows which cells are chosen.
             .DefaultCellStyle.SelectionBackColor = .DefaultCellStyle.BackColor
             .DefaultCellStyle.SelectionForeColor = .DefaultCellStyle.ForeColor
@@ -434,7 +434,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub TB_PGM_CellClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles TB_PGM.CellMouseUp
+    Private Sub TB_PGM_CellMouseUp(sender As Object, e As DataGridViewCellMouseEventArgs) Handles TB_PGM.CellMouseUp
         If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex < 0 Then Exit Sub
         ' The marks follow the mouse up, which comes after the click's selection on every
