@@ -16,27 +16,27 @@ Public Class ListerRepertoire
     Public Sub ListerMesRepertoire(ByVal Rep As String, ByVal Parent As TreeNode, ByVal ProgOnly As Boolean)
         ''On liste le contenu du repertoire REP (en FICHIERS et SOUS-REPERTOIRES)
         Try
-            For Each z As String In Directory.GetFileSystemEntries(Rep)
+            For Each Chemin As String In Directory.GetFileSystemEntries(Rep)
                 ''Le fichier est juste dans le répertoire, on la retire
-                Dim es As String = Mid(z, Len(Rep) + 1)
-                es = Replace(es, Path.DirectorySeparatorChar, "")
-                If File.Exists(z) And ProgOnly = False Then
+                Dim Nom As String = Mid(Chemin, Len(Rep) + 1)
+                Nom = Replace(Nom, Path.DirectorySeparatorChar, "")
+                If File.Exists(Chemin) And ProgOnly = False Then
                     Dim tt As String = ""
                     ' The last three characters are compared case-insensitively, and a text file's
                     ' whole content becomes its tooltip.
-                    If UCase(Right(z, 3)) = "TXT" Then tt = My.Computer.FileSystem.ReadAllText(z)
-                    If UCase(Right(z, 3)) = "WAV" Then tt = "Double-cliquer pour jouer le son"
-                    AddNode(es, True, Parent, tt, z)
-                ElseIf Not File.Exists(z) Then
+                    If UCase(Right(Chemin, 3)) = "TXT" Then tt = My.Computer.FileSystem.ReadAllText(Chemin)
+                    If UCase(Right(Chemin, 3)) = "WAV" Then tt = "Double-cliquer pour jouer le son"
+                    AddNode(Nom, True, Parent, tt, Chemin)
+                ElseIf Not File.Exists(Chemin) Then
                     Dim Ok As Boolean = (ProgOnly = False)
-                    If Left(es, 1) = "#" Then Ok = True
-                    If es = "PGM" Then Ok = True
+                    If Left(Nom, 1) = "#" Then Ok = True
+                    If Nom = "PGM" Then Ok = True
                     ' Below a node whose text starts with "PGM", every folder is listed, even in
                     ' ProgOnly mode.
                     If Not IsNothing(Parent) Then If Left(Parent.Text, 3) = "PGM" Then Ok = True
                     If Ok Then
-                        Dim n As TreeNode = AddNode(es, False, Parent, "", "")
-                        ListerMesRepertoire(z, n, ProgOnly)
+                        Dim n As TreeNode = AddNode(Nom, False, Parent, "", "")
+                        ListerMesRepertoire(Chemin, n, ProgOnly)
                     End If
                 End If
             Next
